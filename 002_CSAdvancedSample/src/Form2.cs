@@ -1,0 +1,436 @@
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace CSAdvancedSample
+{
+	/// <summary>
+	/// Dialog that lists each identification property of the currently selected display, one row
+	/// per property.
+	/// </summary>
+	public class Form2 : System.Windows.Forms.Form
+	{
+		#region  Windows Form Designer generated code 
+
+		/// <summary>
+		/// Two-column details view: property name on the left, value or "-" on the right.
+		/// </summary>
+		private void InitializeComponent()
+		{
+			this.ColumnHeader2 = new System.Windows.Forms.ColumnHeader();
+			this.bkClose = new System.Windows.Forms.Button();
+			this.lv = new System.Windows.Forms.ListView();
+			this.ColumnHeader1 = new System.Windows.Forms.ColumnHeader();
+			this.SuspendLayout();
+			//
+			//ColumnHeader2
+			//
+			this.ColumnHeader2.Text = "Value";
+			this.ColumnHeader2.Width = 350;
+			//
+			//bkClose
+			//
+			this.bkClose.Location = new System.Drawing.Point(244, 339);
+			this.bkClose.Name = "bkClose";
+			this.bkClose.Size = new System.Drawing.Size(75, 23);
+			this.bkClose.TabIndex = 3;
+			this.bkClose.Text = "Close";
+			this.bkClose.UseVisualStyleBackColor = true;
+			this.bkClose.Click += new System.EventHandler(this.bkClose_Click);
+			//
+			//lv
+			//
+			this.lv.Columns.AddRange(new System.Windows.Forms.ColumnHeader[] {
+			this.ColumnHeader1,
+			this.ColumnHeader2});
+			this.lv.FullRowSelect = true;
+			this.lv.GridLines = true;
+			this.lv.Location = new System.Drawing.Point(11, 11);
+			this.lv.MultiSelect = false;
+			this.lv.Name = "lv";
+			this.lv.Size = new System.Drawing.Size(540, 322);
+			this.lv.TabIndex = 2;
+			this.lv.UseCompatibleStateImageBehavior = false;
+			this.lv.View = System.Windows.Forms.View.Details;
+			//
+			//ColumnHeader1
+			//
+			this.ColumnHeader1.Text = "Option";
+			this.ColumnHeader1.Width = 150;
+			//
+			//Form2
+			//
+			this.AutoScaleDimensions = new System.Drawing.SizeF(6f, 13f);
+			this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
+			this.ClientSize = new System.Drawing.Size(562, 372);
+			this.Controls.Add(this.bkClose);
+			this.Controls.Add(this.lv);
+			this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle;
+			this.MaximizeBox = false;
+			this.MinimizeBox = false;
+			this.Name = "Form2";
+			this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
+			this.Text = "EDID parser";
+			this.Load += new System.EventHandler(this.Form2_Load);
+			this.ResumeLayout(false);
+
+		}
+
+		//Form overrides dispose to clean up the component list.
+		protected override void Dispose(bool disposing)
+		{
+			// Designer components are disposed only on an explicit Dispose, not from the finalizer
+			// path.
+			if (disposing) {
+				if (components != null) {
+					components.Dispose();
+				}
+			}
+			base.Dispose(disposing);
+		}
+
+		//Required by the Windows Form Designer
+		private System.ComponentModel.IContainer components;
+		internal System.Windows.Forms.ColumnHeader ColumnHeader2;
+		internal System.Windows.Forms.Button bkClose;
+		internal System.Windows.Forms.ListView lv;
+		internal System.Windows.Forms.ColumnHeader ColumnHeader1;
+		//NOTE: The following procedure is required by the Windows Form Designer
+		//It can be modified using the Windows Form Designer.  
+		//Do not modify it using the code editor.
+
+		#endregion
+
+		#region  EDID options 
+
+		public const int ERROR_FIRST = unchecked((int)0x70000000);
+		/// <summary>
+		/// Option codes passed to GetEDIDOption; each one selects a single property to read from
+		/// the handle filled by ReadEDID.
+		/// </summary>
+		public const int EDID_PNPID = 1;
+		public const int EDID_MANUFACTURER = 2;
+		public const int EDID_OPTIMALRESX = 3;
+		public const int EDID_OPTIMALRESY = 4;
+		public const int EDID_SERIALNUMBER = 5;
+		public const int EDID_MONITORNAME = 6;
+		public const int EDID_MINHFREQ = 7;
+		public const int EDID_MAXHFREQ = 8;
+		public const int EDID_MINVFREQ = 9;
+		public const int EDID_MAXVFREQ = 10;
+		public const int EDID_GAMMA = 11;
+		public const int EDID_MANUFACTUREDATE = 12;
+		public const int EDID_INPUTTYPE = 13;
+		public const int EDID_HSIZE = 14;
+		public const int EDID_VSIZE = 15;
+		public const int EDID_ASPECTRATIO = 16;
+		public const int EDID_POWERMAN = 17;
+		public const int EDID_VERSION = 18;
+		public const int EDID_DISPLAYTYPE = 19;
+
+		#endregion
+
+		public Form2()
+		{
+			InitializeComponent();
+		}
+
+		/// <summary>
+		/// Rows are added in a fixed order, one per EDID_ option code. A property that cannot be
+		/// read still gets a row, so the list always has the same number of entries.
+		/// </summary>
+		private void Form2_Load(object sender, System.EventArgs e)
+		{
+			// declare variables
+
+			int EDID;
+			// Opaque handle filled by ReadEDID and passed by reference to every later
+			// GetEDIDOption call. It must not be replaced between calls.
+			object EDIDHandle;
+			int Index;
+			int Result;
+			string Buffer;
+
+			// initialization
+
+			Index = Form1.Displays[Form1.CurInd];
+			// The handle starts as a placeholder object because it is passed by ref and needs a
+			// value before the call.
+			EDIDHandle = new object();
+			// Clearing first keeps rows from a previous load from piling up under the new ones.
+			lv.Items.Clear();
+
+			// get display EDID
+
+			Form1.i2c.ReadEDID(Index, ref EDIDHandle);
+
+			// EDID_PNPID
+
+			ListViewItem item = lv.Items.Add("EDID_PNPID");
+			EDID = EDID_PNPID;
+			// Each read gets a new buffer of 1024 NUL characters, matching the length argument of
+			// 1024. The two numbers must change together.
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			// Results below ERROR_FIRST (0x70000000) count as success. Anything at or above it
+			// shows "-" instead of a value.
+			if (Result < ERROR_FIRST) {
+				// Trimming is applied only to a successful read; the failure branch never looks at
+				// the buffer.
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MANUFACTURER
+
+			item = lv.Items.Add("EDID_MANUFACTURER");
+			// Every block below repeats the same sequence: set the code, allocate a new buffer,
+			// read, then add the value or "-".
+			EDID = EDID_MANUFACTURER;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_OPTIMALRESX
+
+			item = lv.Items.Add("EDID_OPTIMALRESX");
+			EDID = EDID_OPTIMALRESX;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_OPTIMALRESY
+
+			item = lv.Items.Add("EDID_OPTIMALRESY");
+			EDID = EDID_OPTIMALRESY;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_SERIALNUMBER
+
+			item = lv.Items.Add("EDID_SERIALNUMBER");
+			EDID = EDID_SERIALNUMBER;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MONITORNAME
+
+			item = lv.Items.Add("EDID_MONITORNAME");
+			EDID = EDID_MONITORNAME;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MINHFREQ
+
+			item = lv.Items.Add("EDID_MINHFREQ");
+			EDID = EDID_MINHFREQ;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MAXHFREQ
+
+			item = lv.Items.Add("EDID_MAXHFREQ");
+			EDID = EDID_MAXHFREQ;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MINVFREQ
+
+			item = lv.Items.Add("EDID_MINVFREQ");
+			EDID = EDID_MINVFREQ;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MAXVFREQ
+
+			item = lv.Items.Add("EDID_MAXVFREQ");
+			EDID = EDID_MAXVFREQ;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_GAMMA
+
+			item = lv.Items.Add("EDID_GAMMA");
+			EDID = EDID_GAMMA;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_MANUFACTUREDATE
+
+			item = lv.Items.Add("EDID_MANUFACTUREDATE");
+			EDID = EDID_MANUFACTUREDATE;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_INPUTTYPE
+
+			item = lv.Items.Add("EDID_INPUTTYPE");
+			EDID = EDID_INPUTTYPE;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_HSIZE
+
+			item = lv.Items.Add("EDID_HSIZE");
+			EDID = EDID_HSIZE;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_VSIZE
+
+			item = lv.Items.Add("EDID_VSIZE");
+			EDID = EDID_VSIZE;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_ASPECTRATIO
+
+			item = lv.Items.Add("EDID_ASPECTRATIO");
+			EDID = EDID_ASPECTRATIO;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_POWERMAN
+
+			item = lv.Items.Add("EDID_POWERMAN");
+			EDID = EDID_POWERMAN;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_VERSION
+
+			item = lv.Items.Add("EDID_VERSION");
+			EDID = EDID_VERSION;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+			// EDID_DISPLAYTYPE
+
+			item = lv.Items.Add("EDID_DISPLAYTYPE");
+			EDID = EDID_DISPLAYTYPE;
+			Buffer = new string((char)0, 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			if (Result < ERROR_FIRST) {
+				Form1.TrimBuffer(ref Buffer);
+				item.SubItems.Add(Buffer);
+			} else {
+				item.SubItems.Add("-");
+			}
+
+		}
+
+		/// <summary>
+		/// Closing the dialog changes no state; the list is rebuilt from the display on the next
+		/// load.
+		/// </summary>
+		private void bkClose_Click(object sender, System.EventArgs e)
+		{
+			Close();
+		}
+
+	}
+
+}
