@@ -357,7 +357,7 @@ namespace CSAdvancedSample
             CurInd = -1;
             // Zero means a device was found. Any other value means there are no devices, and the
             // list stays empty.
-            int res = i2c.EnumGetFirst(ref Displays[DevCnt]);
+            int res = i2c.EnumGetFirst(out Displays[DevCnt]);
             if ((res != 0))
             {
                 return;
@@ -367,7 +367,7 @@ namespace CSAdvancedSample
             string model = new string(new Char[256]);
             string five;
             object EDIDbuf = null;
-            i2c.ReadEDID(Displays[DevCnt], ref EDIDbuf);
+            i2c.ReadEDID(Displays[DevCnt], out EDIDbuf);
             i2c.GetEDIDOption(ref EDIDbuf, EDID_MONITORNAME, ref cod, 256);
             TrimBuffer(ref cod);
             i2c.GetEDIDOption(ref EDIDbuf, EDID_PNPID, ref model, 256);
@@ -378,11 +378,11 @@ namespace CSAdvancedSample
             DevCnt = (DevCnt + 1);
             // Enumeration continues until EnumGetNext returns nonzero. Each found handle is stored
             // at the same index as its combo item.
-            while ((i2c.EnumGetNext(ref Displays[DevCnt]) == 0))
+            while ((i2c.EnumGetNext(out Displays[DevCnt]) == 0))
             {
                 cod = new string(new Char[256]);
                 model = new string(new Char[256]);
-                i2c.ReadEDID(Displays[DevCnt], ref EDIDbuf);
+                i2c.ReadEDID(Displays[DevCnt], out EDIDbuf);
                 i2c.GetEDIDOption(ref EDIDbuf, EDID_MONITORNAME, ref cod, 256);
                 TrimBuffer(ref cod);
                 i2c.GetEDIDOption(ref EDIDbuf, EDID_PNPID, ref model, 256);
@@ -471,7 +471,7 @@ namespace CSAdvancedSample
                     'F'};
             System.Text.StringBuilder t = new System.Text.StringBuilder(100);
             object EDIDbuf = null;
-            i2c.ReadEDID(Display, ref EDIDbuf);
+            i2c.ReadEDID(Display, out EDIDbuf);
             byte[] EDID = LoadComObjectIntoByteArray(EDIDbuf);
             char ch;
             this.lbEDID.Items.Clear();
@@ -495,7 +495,7 @@ namespace CSAdvancedSample
                     t.Append(ch);
                     t.Append(" ");
                 }
-                this.lbEDID.Items.Add(t);
+                this.lbEDID.Items.Add(t.ToString());
                 t.Length = 0;
             }
         }
@@ -611,7 +611,7 @@ namespace CSAdvancedSample
             
             int MinValue = 0;
             
-            ret = i2c.GetMonitorBrightness(Displays[CurInd], ref MinValue, ref curValue, ref BrightMax);
+            ret = i2c.GetMonitorBrightness(Displays[CurInd], out MinValue, out curValue, out BrightMax);
             if ((ret == 0))
             {
                 this.gbBrightness.Enabled = true;
@@ -619,7 +619,7 @@ namespace CSAdvancedSample
                 this.lbBrightMax.Text = BrightMax.ToString();
                 this.tbBrightness.Value = this.CalculatePos(curValue, BrightMax);
             }
-            ret = i2c.GetMonitorContrast(Displays[CurInd], ref MinValue, ref curValue, ref ContrastMax);
+            ret = i2c.GetMonitorContrast(Displays[CurInd], out MinValue, out curValue, out ContrastMax);
             if ((ret == 0))
             {
                 this.gbContrast.Enabled = true;
@@ -629,7 +629,7 @@ namespace CSAdvancedSample
             }
             // Gain index 0, 1 and 2 match GAINTYPE_RED, GAINTYPE_GREEN and GAINTYPE_BLUE, which
             // the setters use.
-            ret = i2c.GetMonitorGain(Displays[CurInd], 0, ref MinValue, ref curValue, ref RedGainMax);
+            ret = i2c.GetMonitorGain(Displays[CurInd], 0, out MinValue, out curValue, out RedGainMax);
             if ((ret == 0))
             {
                 this.gbRedGain.Enabled = true;
@@ -637,7 +637,7 @@ namespace CSAdvancedSample
                 this.lbRedGainMax.Text = RedGainMax.ToString();
                 this.tbRedGain.Value = this.CalculatePos(curValue, RedGainMax);
             }
-            ret = i2c.GetMonitorGain(Displays[CurInd], 1, ref MinValue, ref curValue, ref GreenGainMax);
+            ret = i2c.GetMonitorGain(Displays[CurInd], 1, out MinValue, out curValue, out GreenGainMax);
             if ((ret == 0))
             {
                 this.gbGreenGain.Enabled = true;
@@ -645,7 +645,7 @@ namespace CSAdvancedSample
                 this.lbGreenGainMax.Text = GreenGainMax.ToString();
                 this.tbGreenGain.Value = this.CalculatePos(curValue, GreenGainMax);
             }
-            ret = i2c.GetMonitorGain(Displays[CurInd], 2, ref MinValue, ref curValue, ref BlueGainMax);
+            ret = i2c.GetMonitorGain(Displays[CurInd], 2, out MinValue, out curValue, out BlueGainMax);
             if ((ret == 0))
             {
                 this.gbBlueGain.Enabled = true;
@@ -655,7 +655,7 @@ namespace CSAdvancedSample
             }
             // Position and size index 0 is X or width, and 1 is Y or height. This matches POSTYPE
             // and SIZETYPE.
-            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], 0, ref MinValue, ref curValue, ref PosXMax);
+            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], 0, out MinValue, out curValue, out PosXMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (PosXMax < 0xFFFF)))
@@ -665,7 +665,7 @@ namespace CSAdvancedSample
                 this.lbPosXMax.Text = PosXMax.ToString();
                 this.tbPosX.Value = this.CalculatePos(curValue, PosXMax);
             }
-            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], 1, ref MinValue, ref curValue, ref PosYMax);
+            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], 1, out MinValue, out curValue, out PosYMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (PosYMax < 0xFFFF)))
@@ -675,7 +675,7 @@ namespace CSAdvancedSample
                 this.lbPosYMax.Text = PosYMax.ToString();
                 this.tbPosY.Value = this.CalculatePos(curValue, PosYMax);
             }
-            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], 0, ref MinValue, ref curValue, ref WidthMax);
+            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], 0, out MinValue, out curValue, out WidthMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (WidthMax < 0xFFFF)))
@@ -685,7 +685,7 @@ namespace CSAdvancedSample
                 this.lbWidthMax.Text = WidthMax.ToString();
                 this.tbWidth.Value = this.CalculatePos(curValue, WidthMax);
             }
-            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], 1, ref MinValue, ref curValue, ref HeightMax);
+            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], 1, out MinValue, out curValue, out HeightMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (HeightMax < 0xFFFF)))
@@ -894,7 +894,15 @@ namespace CSAdvancedSample
         
         private void HomePageToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            Process.Start("http://www.vendor.example/wini2cddc/");
+            try
+            {
+                Process.Start("http://www.vendor.example/wini2cddc/");
+            }
+            catch (Win32Exception)
+            {
+                // Mono opens no URL through the shell; xdg-open is the system's opener there.
+                Process.Start("xdg-open", "http://www.vendor.example/wini2cddc/");
+            }
         }
         
         /// <summary>

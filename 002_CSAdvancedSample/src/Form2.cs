@@ -155,15 +155,15 @@ namespace CSAdvancedSample
 			// initialization
 
 			Index = Form1.Displays[Form1.CurInd];
-			// The handle starts as a placeholder object because it is passed by ref and needs a
-			// value before the call.
+			// The handle starts as a placeholder object; ReadEDID, which takes it as out, replaces
+			// it.
 			EDIDHandle = new object();
 			// Clearing first keeps rows from a previous load from piling up under the new ones.
 			lv.Items.Clear();
 
 			// get display EDID
 
-			Form1.i2c.ReadEDID(Index, ref EDIDHandle);
+			Form1.i2c.ReadEDID(Index, out EDIDHandle);
 
 			// EDID_PNPID
 

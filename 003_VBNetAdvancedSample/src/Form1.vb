@@ -616,7 +616,12 @@ Public Class Form1
     End Sub
 
     Private Sub HomePageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HomePageToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.vendor.example/wini2cddc/")
+        Try
+            System.Diagnostics.Process.Start("http://www.vendor.example/wini2cddc/")
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono opens no URL through the shell; xdg-open is the system's opener there.
+            System.Diagnostics.Process.Start("xdg-open", "http://www.vendor.example/wini2cddc/")
+        End Try
     End Sub
 
     Private Function CalculateValue(ByVal pos As Integer, ByVal max As Integer) As Integer
