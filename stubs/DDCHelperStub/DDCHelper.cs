@@ -466,7 +466,7 @@ namespace DDCHelperStub
 
 		private static void Reset(Monitor m, IEnumerable<int> codes)
 		{
-			foreach (int code in codes.ToList())
+			foreach (int code in codes)
 			{
 				if (m.Vcp.ContainsKey(code) && m.Factory.ContainsKey(code)) m.Vcp[code] = (int[])m.Factory[code].Clone();
 			}
