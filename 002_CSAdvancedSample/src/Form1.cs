@@ -287,6 +287,9 @@ namespace CSAdvancedSample
         public Form1()
         {
             this.InitializeComponent();
+            // Both tabs start stale, so that they load, or disable their groups, when first shown.
+            this.ts1.Tag = 1;
+            this.ts2.Tag = 1;
         }
         
         /// <summary>
@@ -313,13 +316,15 @@ namespace CSAdvancedSample
         
         /// <summary>
         /// The library fills caller-supplied buffers that were pre-filled with NUL characters.
-        /// First surrounding whitespace is removed, then any leading or trailing NULs.
+        /// Surrounding whitespace is removed, then any leading or trailing NULs, then the
+        /// whitespace that stood before the NULs.
         /// </summary>
         public static void TrimBuffer(ref string buf)
         {
             buf = buf.Trim();
             buf = buf.Trim(new Char[] {
                     '\0'});
+            buf = buf.Trim();
         }
         
         private void Form1_Load(object sender, EventArgs e)
@@ -471,12 +476,18 @@ namespace CSAdvancedSample
                     'F'};
             System.Text.StringBuilder t = new System.Text.StringBuilder(100);
             object EDIDbuf = null;
-            i2c.ReadEDID(Display, out EDIDbuf);
+            this.lbEDID.Items.Clear();
+            int ret = i2c.ReadEDID(Display, out EDIDbuf);
+            if ((ret != 0))
+            {
+                ShowError(ret);
+                return;
+            }
             byte[] EDID = LoadComObjectIntoByteArray(EDIDbuf);
             char ch;
-            this.lbEDID.Items.Clear();
-            // i steps through 0x00, 0x10, ... 0x70. Rows start at those offsets.
-            for (int i = 0; (i < 0x80); i += 16)
+            // i steps through 0x00, 0x10, ... 0x70. Rows start at those offsets, as far as the
+            // buffer holds whole rows.
+            for (int i = 0; ((i < 0x80) && (i + 16 <= EDID.Length)); i += 16)
             {
                 // The high nibble gives the first offset digit. i is always a multiple of 16, so
                 // the low nibble is always 0. For example, i = 0x30 gives "30: ".
@@ -863,7 +874,11 @@ namespace CSAdvancedSample
             // This sleep runs on the UI thread, so the form does not respond for the five seconds
             // before power returns.
             System.Threading.Thread.Sleep(5000);
-            i2c.SetMonitorPowerMode(Displays[CurInd], POWER_ON);
+            ret = i2c.SetMonitorPowerMode(Displays[CurInd], POWER_ON);
+            if ((ret > ERROR_FIRST))
+            {
+                ShowError(ret);
+            }
         }
         
         private void bkParseEDID_Click(object sender, EventArgs e)

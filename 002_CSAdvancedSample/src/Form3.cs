@@ -66,6 +66,13 @@ namespace CSAdvancedSample
 		/// </summary>
 		private void bkOK_Click(object sender, System.EventArgs e)
 		{
+			// Nothing is set until both numbers read.
+			int Freq, Timeout;
+			if (!int.TryParse(edFreq.Text, out Freq) || !int.TryParse(edTimeout.Text, out Timeout)) {
+				MessageBox.Show("The I2C bus frequency and timeout must be whole numbers.");
+				return;
+			}
+
 			// set communication logic
 
 			int Value;
@@ -88,7 +95,7 @@ namespace CSAdvancedSample
 
 			// set I2C bus frequency
 
-			Value = int.Parse(edFreq.Text);
+			Value = Freq;
 			// The frequency is clamped to 1000 to 100000 Hz; for example, 500 becomes 1000 and
 			// 400000 becomes 100000.
 			if (Value < 1000) {
@@ -101,7 +108,7 @@ namespace CSAdvancedSample
 
 			// set I2C bus timeout
 
-			Value = int.Parse(edTimeout.Text);
+			Value = Timeout;
 			// The timeout is clamped to 1 to 10000; the label shows the unit as microseconds.
 			if (Value < 1) {
 				Value = 1;

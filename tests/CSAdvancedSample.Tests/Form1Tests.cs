@@ -12,6 +12,7 @@ namespace CSAdvancedSample.Tests
 	{
 		const string LcdRow0 = "00: 00 FF FF FF FF FF FF 00 63 3A 2B 1A 00 00 00 00 ";
 		const string CrtRow0 = "00: 00 FF FF FF FF FF FF 00 46 53 70 01 00 00 00 00 ";
+		const string Form3Numbers = "The I2C bus frequency and timeout must be whole numbers.";
 		const string LcdCaps = "(prot(monitor)type(lcd)model(XYZ 24 Wide)cmds(01 02 03 07 0C F3)vcp(02 04 08 10 12 16 18 1A B6 D6(01 04))mccs_ver(2.1))";
 
 		static string[] Parse(Form1 f)
@@ -51,6 +52,8 @@ namespace CSAdvancedSample.Tests
 				Form1 f = null;
 				Assert.Equal("Cannot open driver, probably driver is not installed or busy by another application.", Ui.Modal(() => f = Ui.Start()));
 				Assert.Empty(f.cbDevices.Items);
+				f.pc.SelectedIndex = 1;
+				Assert.False(f.gbBrightness.Enabled);
 				f.Dispose();
 			});
 		}
@@ -96,6 +99,9 @@ namespace CSAdvancedSample.Tests
 				f.bkGetEDID.PerformClick();
 				Assert.Equal(8, f.lbEDID.Items.Count);
 				Assert.Equal(LcdRow0, f.lbEDID.Items[0].ToString());
+				Form1.i2c.DeinitDDCHelper();
+				Assert.Equal("Error #70000007", Ui.Modal(f.bkGetEDID.PerformClick));
+				Assert.Empty(f.lbEDID.Items);
 			}
 		}
 
@@ -291,11 +297,17 @@ namespace CSAdvancedSample.Tests
 				Ui.Modal(f.bkOptions.PerformClick, w =>
 				{
 					Form3 o = (Form3)w;
+					o.rb2.Checked = true;
+					o.edFreq.Text = "";
+					Assert.Equal(Form3Numbers, Ui.Modal(o.bkOK.PerformClick));
 					o.edFreq.Text = "400000";
+					o.edTimeout.Text = "x";
+					Assert.Equal(Form3Numbers, Ui.Modal(o.bkOK.PerformClick));
+					Assert.Equal(new[] { 4, 1000, 10000 }, Enumerable.Range(0, 3).Select(Form1.i2c.GetLibraryOption));
 					o.edTimeout.Text = "0";
 					o.bkOK.PerformClick();
 				});
-				Assert.Equal(new[] { 100000, 1 }, new[] { 1, 2 }.Select(Form1.i2c.GetLibraryOption));
+				Assert.Equal(new[] { 2, 100000, 1 }, Enumerable.Range(0, 3).Select(Form1.i2c.GetLibraryOption));
 			}
 		}
 

@@ -23,7 +23,7 @@ namespace CSAdvancedSample.Tests
 		}
 
 		/// <summary>
-		/// Runs act and hands the first modal window it opens to answer, or closes it. Returns the
+		/// Runs act and hands the modal window it opens, the newest, to answer, or closes it. Returns the
 		/// message box's text or the window's title; null when no window opened.
 		/// </summary>
 		public static string Modal(Action act, Action<Form> answer = null)
@@ -32,7 +32,7 @@ namespace CSAdvancedSample.Tests
 			var timer = new Timer { Interval = 50 };
 			timer.Tick += (s, e) =>
 			{
-				Form modal = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Modal);
+				Form modal = Application.OpenForms.Cast<Form>().LastOrDefault(f => f.Modal);
 				if (modal == null) return;
 				timer.Stop();
 				FieldInfo text = modal.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
