@@ -117,6 +117,7 @@ Public Class Form1
     Sub TrimBuffer(ByRef buf As String)
         buf = buf.Trim
         buf = buf.Trim(New Char() {Chr(0)})
+        buf = buf.Trim
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -237,6 +238,10 @@ Public Class Form1
 
         lbEDID.Items.Clear()
         res = i2c.ReadEDID(Display, buf)
+        If res <> 0 Then
+            ShowError(res)
+            Exit Sub
+        End If
         ' Shows the first 128 bytes as 8 rows of 16, labelled with the row offset in hex; i = 48
         ' gives "30: ". buf must hold at least 128 elements.
         For i = 0 To 128 - 16 Step 16
@@ -589,6 +594,9 @@ Public Class Form1
         ' power is turned back on. If the first call fails, the second is never made.
         System.Threading.Thread.Sleep(5000)
         res = i2c.SetMonitorPowerMode(Displays(CurInd), POWER_ON)
+        If res <> 0 Then
+            ShowError(res)
+        End If
     End Sub
 
     Private Sub bkParseEDID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkParseEDID.Click

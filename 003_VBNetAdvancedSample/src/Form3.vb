@@ -34,6 +34,12 @@ Public Class Form3
     End Sub
 
     Private Sub bkOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkOK.Click
+        ' Nothing is set until both numbers read.
+        Dim Freq, Timeout As Integer
+        If Not Integer.TryParse(edFreq.Text, Freq) OrElse Not Integer.TryParse(edTimeout.Text, Timeout) Then
+            MsgBox("The I2C bus frequency and timeout must be whole numbers.")
+            Exit Sub
+        End If
         Dim Value As Integer
         If rb2.Checked Then
             Value = COMMLOGIC_MODE2
@@ -49,12 +55,12 @@ Public Class Form3
         Form1.i2c.SetLibraryOption(OPT_COMMLOGIC, Value)
 
         ' The frequency is clamped to 1000 to 100000 Hz, the timeout to 1 to 10000.
-        Value = Integer.Parse(edFreq.Text)
+        Value = Freq
         If Value < 1000 Then Value = 1000
         If Value > 100000 Then Value = 100000
         Form1.i2c.SetLibraryOption(OPT_I2CFREQ, Value)
 
-        Value = Integer.Parse(edTimeout.Text)
+        Value = Timeout
         If Value < 1 Then Value = 1
         If Value > 10000 Then Value = 10000
         Form1.i2c.SetLibraryOption(OPT_I2CTIMEOUT, Value)

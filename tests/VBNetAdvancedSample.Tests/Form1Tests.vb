@@ -7,6 +7,7 @@ Public Class Form1Tests
 
     Const LcdRow0 = "00: 00 FF FF FF FF FF FF 00 63 3A 2B 1A 00 00 00 00 "
     Const CrtRow0 = "00: 00 FF FF FF FF FF FF 00 46 53 70 01 00 00 00 00 "
+    Const Form3Numbers = "The I2C bus frequency and timeout must be whole numbers."
     Const LcdCaps = "(prot(monitor)type(lcd)model(XYZ 24 Wide)cmds(01 02 03 07 0C F3)vcp(02 04 08 10 12 16 18 1A B6 D6(01 04))mccs_ver(2.1))"
 
     Private Shared Function Parse(ByVal f As Form1) As String()
@@ -80,6 +81,9 @@ Public Class Form1Tests
             f.bkGetEDID.PerformClick()
             Assert.Equal(8, f.lbEDID.Items.Count)
             Assert.Equal(LcdRow0, f.lbEDID.Items(0).ToString())
+            f.i2c.DeinitDDCHelper()
+            Assert.Equal("Error #70000007", Ui.Modal(AddressOf f.bkGetEDID.PerformClick))
+            Assert.Empty(f.lbEDID.Items)
         End Using
     End Sub
 
@@ -257,11 +261,17 @@ Public Class Form1Tests
             Ui.Modal(AddressOf f.bkOptions.PerformClick,
                 Sub(w)
                     Dim o As Form3 = w
+                    o.rb2.Checked = True
+                    o.edFreq.Text = ""
+                    Assert.Equal(Form3Numbers, Ui.Modal(AddressOf o.bkOK.PerformClick))
                     o.edFreq.Text = "400000"
+                    o.edTimeout.Text = "x"
+                    Assert.Equal(Form3Numbers, Ui.Modal(AddressOf o.bkOK.PerformClick))
+                    Assert.Equal(New Integer() {4, 1000, 10000}, Enumerable.Range(0, 3).Select(Function(i) f.i2c.GetLibraryOption(i)))
                     o.edTimeout.Text = "0"
                     o.bkOK.PerformClick()
                 End Sub)
-            Assert.Equal(New Integer() {100000, 1}, {1, 2}.Select(Function(i) f.i2c.GetLibraryOption(i)))
+            Assert.Equal(New Integer() {2, 100000, 1}, Enumerable.Range(0, 3).Select(Function(i) f.i2c.GetLibraryOption(i)))
         End Using
     End Sub
 

@@ -20,7 +20,7 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Runs act and hands the first modal window it opens to answer, or closes it. Returns the
+    ''' Runs act and hands the modal window it opens, the newest, to answer, or closes it. Returns the
     ''' message box's text or the window's title; Nothing when no window opened.
     ''' </summary>
     Function Modal(ByVal act As Action, Optional ByVal answer As Action(Of Form) = Nothing) As String
@@ -28,7 +28,7 @@ Module Ui
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                Dim w As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
+                Dim w As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
                 If w Is Nothing Then Exit Sub
                 timer.Stop()
                 Dim text As FieldInfo = w.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
