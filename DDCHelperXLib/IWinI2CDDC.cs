@@ -146,11 +146,11 @@ namespace DDCHelperXLib
 			Guid g;
 			// Identifies the event interface whose connection point is looked up below; the bytes
 			// must stay exactly as written.
-			g = new Guid(new byte[] { 0xf3, (byte)0x22, (byte)0xa0, (byte)0xe8, (byte)0x6e, (byte)0x44, (byte)30, (byte)0x4d, (byte)0xba, (byte)0xab, (byte)0x54, (byte)0x1a, (byte)0xcd, (byte)0x93, (byte)0xbc, (byte)0x41 });
+			g = new Guid(new byte[] { 0xf3, 0x22, 0xa0, 0xe8, 0x6e, 0x44, 0x1e, 0x4d, 0xba, 0xab, 0x54, 0x1a, 0xcd, 0x93, 0xbc, 0x41 });
 			// The connection point is located by interface id through the container passed to the
 			// constructor.
 			m_ConnectionPointContainer.FindConnectionPoint(ref g, out cp);
-			m_ConnectionPoint = (IConnectionPoint)cp;
+			m_ConnectionPoint = cp;
 			// Keeps the sink helpers created by this provider.
 			m_aEventSinkHelpers = new ArrayList();
 		}
