@@ -151,55 +151,55 @@ namespace CSAdvancedSample
         
         public const int EDID_DISPLAYTYPE = 19;
         
-        public const int ERROR_FIRST = 1879048192;
+        public const int ERROR_FIRST = 0x70000000;
         
-        public const int ERROR_CANNOTINSTALLDRIVER = 1879048193;
+        public const int ERROR_CANNOTINSTALLDRIVER = 0x70000001;
         
-        public const int ERROR_CANNOTUNNSTALLDRIVER = 1879048194;
+        public const int ERROR_CANNOTUNNSTALLDRIVER = 0x70000002;
         
-        public const int ERROR_CANNOTSTARTDRIVER = 1879048195;
+        public const int ERROR_CANNOTSTARTDRIVER = 0x70000003;
         
-        public const int ERROR_CANNOTSTOPDRIVER = 1879048196;
+        public const int ERROR_CANNOTSTOPDRIVER = 0x70000004;
         
-        public const int ERROR_DRIVERNOTINSTALLED = 1879048197;
+        public const int ERROR_DRIVERNOTINSTALLED = 0x70000005;
         
-        public const int ERROR_CANNOTOPENDRIVER = 1879048198;
+        public const int ERROR_CANNOTOPENDRIVER = 0x70000006;
         
-        public const int ERROR_DRIVERNOTOPENED = 1879048199;
+        public const int ERROR_DRIVERNOTOPENED = 0x70000007;
         
-        public const int ERROR_INVALIDPARAMETER = 1879048208;
+        public const int ERROR_INVALIDPARAMETER = 0x70000010;
         
-        public const int ERROR_I2CREAD = 1879048209;
+        public const int ERROR_I2CREAD = 0x70000011;
         
-        public const int ERROR_I2CWRITE = 1879048210;
+        public const int ERROR_I2CWRITE = 0x70000012;
         
-        public const int ERROR_INVALIDEDID = 1879048211;
+        public const int ERROR_INVALIDEDID = 0x70000013;
         
-        public const int ERROR_INVALIDI2CADDRESS = 1879048212;
+        public const int ERROR_INVALIDI2CADDRESS = 0x70000014;
         
-        public const int ERROR_READCAPABILITES = 1879048213;
+        public const int ERROR_READCAPABILITES = 0x70000015;
         
-        public const int ERROR_NOMOREDEVICES = 1879048214;
+        public const int ERROR_NOMOREDEVICES = 0x70000016;
         
-        public const int ERROR_ENUMNOTSTARTED = 1879048215;
+        public const int ERROR_ENUMNOTSTARTED = 0x70000017;
         
-        public const int ERROR_INVALIDDEVICE = 1879048216;
+        public const int ERROR_INVALIDDEVICE = 0x70000018;
         
-        public const int ERROR_SMALLBUFFER = 1879048217;
+        public const int ERROR_SMALLBUFFER = 0x70000019;
         
-        public const int ERROR_COMMANDCODE = 1879048218;
+        public const int ERROR_COMMANDCODE = 0x7000001A;
         
-        public const int ERROR_UNKNOWN = 1879048219;
+        public const int ERROR_UNKNOWN = 0x7000001B;
         
-        public const int ERROR_NOT_PCI_MODE = 1879048220;
+        public const int ERROR_NOT_PCI_MODE = 0x7000001C;
         
-        public const int ERROR_UNKNOWNOPTION = 1879048221;
+        public const int ERROR_UNKNOWNOPTION = 0x7000001D;
         
-        public const int ERROR_DATANOTFOUND = 1879048222;
+        public const int ERROR_DATANOTFOUND = 0x7000001E;
         
-        public const int ERROR_DEMOVERSION_NOTSUPPORTED = 1879048432;
+        public const int ERROR_DEMOVERSION_NOTSUPPORTED = 0x700000F0;
         
-        public const int ERROR_DEMOVERSION_EXPIRED = 1879048433;
+        public const int ERROR_DEMOVERSION_EXPIRED = 0x700000F1;
         
         public const int TECHNOLOGY_MASKCRT = 1;
         
@@ -305,13 +305,12 @@ namespace CSAdvancedSample
         }
         
         /// <summary>
-        /// Library error codes are shown in hex. For example, 1879048209 is shown as "Error
+        /// Library error codes are shown in hex. For example, 0x70000011 is shown as "Error
         /// #70000011".
         /// </summary>
         public static void ShowError(int err)
         {
-            string mm = ("Error #" + err.ToString("X"));
-            MessageBox.Show(mm);
+            MessageBox.Show("Error #" + err.ToString("X"));
         }
         
         /// <summary>
@@ -368,32 +367,29 @@ namespace CSAdvancedSample
                 return;
             }
             // 256-character buffers, matching the length passed to GetEDIDOption.
-            string cod = new string(new Char[256]);
-            string model = new string(new Char[256]);
-            string five;
+            string name = new string(new Char[256]);
+            string pnpId = new string(new Char[256]);
             object EDIDbuf = null;
             i2c.ReadEDID(Displays[DevCnt], out EDIDbuf);
-            i2c.GetEDIDOption(ref EDIDbuf, EDID_MONITORNAME, ref cod, 256);
-            TrimBuffer(ref cod);
-            i2c.GetEDIDOption(ref EDIDbuf, EDID_PNPID, ref model, 256);
-            TrimBuffer(ref model);
+            i2c.GetEDIDOption(ref EDIDbuf, EDID_MONITORNAME, ref name, 256);
+            TrimBuffer(ref name);
+            i2c.GetEDIDOption(ref EDIDbuf, EDID_PNPID, ref pnpId, 256);
+            TrimBuffer(ref pnpId);
             // Item text is "monitor name (PnP ID)".
-            five = (cod + (" (" + (model + ")")));
-            this.cbDevices.Items.Add(five);
+            this.cbDevices.Items.Add(name + " (" + pnpId + ")");
             DevCnt = (DevCnt + 1);
             // Enumeration continues until EnumGetNext returns nonzero. Each found handle is stored
             // at the same index as its combo item.
             while ((i2c.EnumGetNext(out Displays[DevCnt]) == 0))
             {
-                cod = new string(new Char[256]);
-                model = new string(new Char[256]);
+                name = new string(new Char[256]);
+                pnpId = new string(new Char[256]);
                 i2c.ReadEDID(Displays[DevCnt], out EDIDbuf);
-                i2c.GetEDIDOption(ref EDIDbuf, EDID_MONITORNAME, ref cod, 256);
-                TrimBuffer(ref cod);
-                i2c.GetEDIDOption(ref EDIDbuf, EDID_PNPID, ref model, 256);
-                TrimBuffer(ref model);
-                five = (cod + (" (" + (model + ")")));
-                this.cbDevices.Items.Add(five);
+                i2c.GetEDIDOption(ref EDIDbuf, EDID_MONITORNAME, ref name, 256);
+                TrimBuffer(ref name);
+                i2c.GetEDIDOption(ref EDIDbuf, EDID_PNPID, ref pnpId, 256);
+                TrimBuffer(ref pnpId);
+                this.cbDevices.Items.Add(name + " (" + pnpId + ")");
                 DevCnt = (DevCnt + 1);
             }
             if ((this.cbDevices.Items.Count > 0))
@@ -409,8 +405,7 @@ namespace CSAdvancedSample
         
         public void ClickRefresh()
         {
-            EventArgs e = new EventArgs();
-            this.bkRefresh_Click(this, e);
+            this.bkRefresh_Click(this, EventArgs.Empty);
         }
         
         /// <summary>
@@ -638,9 +633,7 @@ namespace CSAdvancedSample
                 this.lbContrastMax.Text = ContrastMax.ToString();
                 this.tbContrast.Value = this.CalculatePos(curValue, ContrastMax);
             }
-            // Gain index 0, 1 and 2 match GAINTYPE_RED, GAINTYPE_GREEN and GAINTYPE_BLUE, which
-            // the setters use.
-            ret = i2c.GetMonitorGain(Displays[CurInd], 0, out MinValue, out curValue, out RedGainMax);
+            ret = i2c.GetMonitorGain(Displays[CurInd], GAINTYPE_RED, out MinValue, out curValue, out RedGainMax);
             if ((ret == 0))
             {
                 this.gbRedGain.Enabled = true;
@@ -648,7 +641,7 @@ namespace CSAdvancedSample
                 this.lbRedGainMax.Text = RedGainMax.ToString();
                 this.tbRedGain.Value = this.CalculatePos(curValue, RedGainMax);
             }
-            ret = i2c.GetMonitorGain(Displays[CurInd], 1, out MinValue, out curValue, out GreenGainMax);
+            ret = i2c.GetMonitorGain(Displays[CurInd], GAINTYPE_GREEN, out MinValue, out curValue, out GreenGainMax);
             if ((ret == 0))
             {
                 this.gbGreenGain.Enabled = true;
@@ -656,7 +649,7 @@ namespace CSAdvancedSample
                 this.lbGreenGainMax.Text = GreenGainMax.ToString();
                 this.tbGreenGain.Value = this.CalculatePos(curValue, GreenGainMax);
             }
-            ret = i2c.GetMonitorGain(Displays[CurInd], 2, out MinValue, out curValue, out BlueGainMax);
+            ret = i2c.GetMonitorGain(Displays[CurInd], GAINTYPE_BLUE, out MinValue, out curValue, out BlueGainMax);
             if ((ret == 0))
             {
                 this.gbBlueGain.Enabled = true;
@@ -664,9 +657,7 @@ namespace CSAdvancedSample
                 this.lbBlueGainMax.Text = BlueGainMax.ToString();
                 this.tbBlueGain.Value = this.CalculatePos(curValue, BlueGainMax);
             }
-            // Position and size index 0 is X or width, and 1 is Y or height. This matches POSTYPE
-            // and SIZETYPE.
-            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], 0, out MinValue, out curValue, out PosXMax);
+            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], POSTYPE_X, out MinValue, out curValue, out PosXMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (PosXMax < 0xFFFF)))
@@ -676,7 +667,7 @@ namespace CSAdvancedSample
                 this.lbPosXMax.Text = PosXMax.ToString();
                 this.tbPosX.Value = this.CalculatePos(curValue, PosXMax);
             }
-            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], 1, out MinValue, out curValue, out PosYMax);
+            ret = i2c.GetMonitorDisplayAreaPosition(Displays[CurInd], POSTYPE_Y, out MinValue, out curValue, out PosYMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (PosYMax < 0xFFFF)))
@@ -686,7 +677,7 @@ namespace CSAdvancedSample
                 this.lbPosYMax.Text = PosYMax.ToString();
                 this.tbPosY.Value = this.CalculatePos(curValue, PosYMax);
             }
-            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], 0, out MinValue, out curValue, out WidthMax);
+            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], SIZETYPE_WIDTH, out MinValue, out curValue, out WidthMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (WidthMax < 0xFFFF)))
@@ -696,7 +687,7 @@ namespace CSAdvancedSample
                 this.lbWidthMax.Text = WidthMax.ToString();
                 this.tbWidth.Value = this.CalculatePos(curValue, WidthMax);
             }
-            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], 1, out MinValue, out curValue, out HeightMax);
+            ret = i2c.GetMonitorDisplayAreaSize(Displays[CurInd], SIZETYPE_HEIGHT, out MinValue, out curValue, out HeightMax);
             // some monitors do not support command but return OK (-1). Ignore it.
             if (((ret == 0) 
                         && (HeightMax < 0xFFFF)))
@@ -1055,7 +1046,7 @@ namespace CSAdvancedSample
             }
             int ret;
             int value = CalculateValue(tbPosX.Value, PosXMax);
-            ret = i2c.SetMonitorDisplayAreaPosition(Displays[CurInd], 0, value);
+            ret = i2c.SetMonitorDisplayAreaPosition(Displays[CurInd], POSTYPE_X, value);
             if ((ret != 0))
             {
                 ShowError(ret);
@@ -1076,7 +1067,7 @@ namespace CSAdvancedSample
             }
             int ret;
             int value = CalculateValue(tbPosY.Value, PosYMax);
-            ret = i2c.SetMonitorDisplayAreaPosition(Displays[CurInd], 1, value);
+            ret = i2c.SetMonitorDisplayAreaPosition(Displays[CurInd], POSTYPE_Y, value);
             if ((ret != 0))
             {
                 ShowError(ret);
@@ -1097,7 +1088,7 @@ namespace CSAdvancedSample
             }
             int ret;
             int value = CalculateValue(tbWidth.Value, WidthMax);
-            ret = i2c.SetMonitorDisplayAreaSize(Displays[CurInd], 0, value);
+            ret = i2c.SetMonitorDisplayAreaSize(Displays[CurInd], SIZETYPE_WIDTH, value);
             if ((ret != 0))
             {
                 ShowError(ret);
@@ -1118,7 +1109,7 @@ namespace CSAdvancedSample
             }
             int ret;
             int value = CalculateValue(tbHeight.Value, HeightMax);
-            ret = i2c.SetMonitorDisplayAreaSize(Displays[CurInd], 1, value);
+            ret = i2c.SetMonitorDisplayAreaSize(Displays[CurInd], SIZETYPE_HEIGHT, value);
             if ((ret != 0))
             {
                 ShowError(ret);

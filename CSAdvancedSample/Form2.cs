@@ -104,7 +104,7 @@ namespace CSAdvancedSample
 
 		#region  EDID options 
 
-		public const int ERROR_FIRST = unchecked((int)0x70000000);
+		public const int ERROR_FIRST = 0x70000000;
 		/// <summary>
 		/// Option codes passed to GetEDIDOption; each one selects a single property to read from
 		/// the handle filled by ReadEDID.
@@ -144,35 +144,30 @@ namespace CSAdvancedSample
 		{
 			// declare variables
 
-			int EDID;
 			// Opaque handle filled by ReadEDID and passed by reference to every later
 			// GetEDIDOption call. It must not be replaced between calls.
 			object EDIDHandle;
-			int Index;
+			int Display;
 			int Result;
 			string Buffer;
 
 			// initialization
 
-			Index = Form1.Displays[Form1.CurInd];
-			// The handle starts as a placeholder object; ReadEDID, which takes it as out, replaces
-			// it.
-			EDIDHandle = new object();
+			Display = Form1.Displays[Form1.CurInd];
 			// Clearing first keeps rows from a previous load from piling up under the new ones.
 			lv.Items.Clear();
 
 			// get display EDID
 
-			Form1.i2c.ReadEDID(Index, out EDIDHandle);
+			Form1.i2c.ReadEDID(Display, out EDIDHandle);
 
 			// EDID_PNPID
 
 			ListViewItem item = lv.Items.Add("EDID_PNPID");
-			EDID = EDID_PNPID;
 			// Each read gets a new buffer of 1024 NUL characters, matching the length argument of
 			// 1024. The two numbers must change together.
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_PNPID, ref Buffer, 1024);
 			// Results below ERROR_FIRST (0x70000000) count as success. Anything at or above it
 			// shows "-" instead of a value.
 			if (Result < ERROR_FIRST) {
@@ -187,11 +182,10 @@ namespace CSAdvancedSample
 			// EDID_MANUFACTURER
 
 			item = lv.Items.Add("EDID_MANUFACTURER");
-			// Every block below repeats the same sequence: set the code, allocate a new buffer,
-			// read, then add the value or "-".
-			EDID = EDID_MANUFACTURER;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			// Every block below repeats the same sequence: allocate a new buffer, read the option,
+			// then add the value or "-".
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MANUFACTURER, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -202,9 +196,8 @@ namespace CSAdvancedSample
 			// EDID_OPTIMALRESX
 
 			item = lv.Items.Add("EDID_OPTIMALRESX");
-			EDID = EDID_OPTIMALRESX;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_OPTIMALRESX, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -215,9 +208,8 @@ namespace CSAdvancedSample
 			// EDID_OPTIMALRESY
 
 			item = lv.Items.Add("EDID_OPTIMALRESY");
-			EDID = EDID_OPTIMALRESY;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_OPTIMALRESY, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -228,9 +220,8 @@ namespace CSAdvancedSample
 			// EDID_SERIALNUMBER
 
 			item = lv.Items.Add("EDID_SERIALNUMBER");
-			EDID = EDID_SERIALNUMBER;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_SERIALNUMBER, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -241,9 +232,8 @@ namespace CSAdvancedSample
 			// EDID_MONITORNAME
 
 			item = lv.Items.Add("EDID_MONITORNAME");
-			EDID = EDID_MONITORNAME;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MONITORNAME, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -254,9 +244,8 @@ namespace CSAdvancedSample
 			// EDID_MINHFREQ
 
 			item = lv.Items.Add("EDID_MINHFREQ");
-			EDID = EDID_MINHFREQ;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MINHFREQ, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -267,9 +256,8 @@ namespace CSAdvancedSample
 			// EDID_MAXHFREQ
 
 			item = lv.Items.Add("EDID_MAXHFREQ");
-			EDID = EDID_MAXHFREQ;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MAXHFREQ, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -280,9 +268,8 @@ namespace CSAdvancedSample
 			// EDID_MINVFREQ
 
 			item = lv.Items.Add("EDID_MINVFREQ");
-			EDID = EDID_MINVFREQ;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MINVFREQ, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -293,9 +280,8 @@ namespace CSAdvancedSample
 			// EDID_MAXVFREQ
 
 			item = lv.Items.Add("EDID_MAXVFREQ");
-			EDID = EDID_MAXVFREQ;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MAXVFREQ, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -306,9 +292,8 @@ namespace CSAdvancedSample
 			// EDID_GAMMA
 
 			item = lv.Items.Add("EDID_GAMMA");
-			EDID = EDID_GAMMA;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_GAMMA, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -319,9 +304,8 @@ namespace CSAdvancedSample
 			// EDID_MANUFACTUREDATE
 
 			item = lv.Items.Add("EDID_MANUFACTUREDATE");
-			EDID = EDID_MANUFACTUREDATE;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_MANUFACTUREDATE, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -332,9 +316,8 @@ namespace CSAdvancedSample
 			// EDID_INPUTTYPE
 
 			item = lv.Items.Add("EDID_INPUTTYPE");
-			EDID = EDID_INPUTTYPE;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_INPUTTYPE, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -345,9 +328,8 @@ namespace CSAdvancedSample
 			// EDID_HSIZE
 
 			item = lv.Items.Add("EDID_HSIZE");
-			EDID = EDID_HSIZE;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_HSIZE, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -358,9 +340,8 @@ namespace CSAdvancedSample
 			// EDID_VSIZE
 
 			item = lv.Items.Add("EDID_VSIZE");
-			EDID = EDID_VSIZE;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_VSIZE, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -371,9 +352,8 @@ namespace CSAdvancedSample
 			// EDID_ASPECTRATIO
 
 			item = lv.Items.Add("EDID_ASPECTRATIO");
-			EDID = EDID_ASPECTRATIO;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_ASPECTRATIO, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -384,9 +364,8 @@ namespace CSAdvancedSample
 			// EDID_POWERMAN
 
 			item = lv.Items.Add("EDID_POWERMAN");
-			EDID = EDID_POWERMAN;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_POWERMAN, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -397,9 +376,8 @@ namespace CSAdvancedSample
 			// EDID_VERSION
 
 			item = lv.Items.Add("EDID_VERSION");
-			EDID = EDID_VERSION;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_VERSION, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
@@ -410,9 +388,8 @@ namespace CSAdvancedSample
 			// EDID_DISPLAYTYPE
 
 			item = lv.Items.Add("EDID_DISPLAYTYPE");
-			EDID = EDID_DISPLAYTYPE;
-			Buffer = new string((char)0, 1024);
-			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID, ref Buffer, 1024);
+			Buffer = new string('\0', 1024);
+			Result = Form1.i2c.GetEDIDOption(ref EDIDHandle, EDID_DISPLAYTYPE, ref Buffer, 1024);
 			if (Result < ERROR_FIRST) {
 				Form1.TrimBuffer(ref Buffer);
 				item.SubItems.Add(Buffer);
