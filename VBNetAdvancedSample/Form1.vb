@@ -4,10 +4,10 @@ Public Class Form1
     Public DevCnt As Integer
     Public CurInd As Integer
     ''' <summary>
-    ''' The upper bound EDID_GAMMA - 1 is 10, so the array holds 11 handles. Index n is the handle
-    ''' for combo box item n.
+    ''' The upper bound is 10, so the array holds 11 handles. Index n is the handle for combo box
+    ''' item n.
     ''' </summary>
-    Public Displays(EDID_GAMMA - 1) As Integer
+    Public Displays(10) As Integer
 
     ''' <summary>
     ''' These hold the raw maxima from the last ts2show. The slider handlers scale their 0 to 100
@@ -105,9 +105,7 @@ Public Class Form1
     ''' Codes are shown in hex, so &amp;H70000011 appears as "Error #70000011".
     ''' </summary>
     Sub ShowError(ByVal err As Integer)
-        Dim msg As String
-        msg = "Error #" + Hex(err)
-        MsgBox(msg)
+        MsgBox("Error #" + Hex(err))
     End Sub
 
     ''' <summary>
@@ -146,10 +144,9 @@ Public Class Form1
     Private Sub bkRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkRefresh.Click
 
         Dim res As Integer
-        Dim name As String, manuname As String
+        Dim name As String, pnpId As String
         Dim buf As New Object
 
-        Dim str2 As String
         cbDevices.Items.Clear()
         DevCnt = 0
         CurInd = -1
@@ -162,28 +159,26 @@ Public Class Form1
         ' Fresh 256-character buffers are needed for each device because the previous strings were
         ' trimmed to their text. Their length matches the 256 passed below.
         name = Space(256)
-        manuname = Space(256)
+        pnpId = Space(256)
         i2c.ReadEDID(Displays(DevCnt), buf)
         i2c.GetEDIDOption(buf, EDID_MONITORNAME, name, 256)
         TrimBuffer(name)
-        i2c.GetEDIDOption(buf, EDID_PNPID, manuname, 256)
-        TrimBuffer(manuname)
-        str2 = name + " (" + manuname + ")"
-        cbDevices.Items.Add(str2)
+        i2c.GetEDIDOption(buf, EDID_PNPID, pnpId, 256)
+        TrimBuffer(pnpId)
+        cbDevices.Items.Add(name + " (" + pnpId + ")")
 
         DevCnt += 1
         ' Each enumerated handle goes into the next slot. This keeps DevCnt equal to the number of
         ' items added and keeps Displays aligned with cbDevices.
         Do While i2c.EnumGetNext(Displays(DevCnt)) = 0
             name = Space(256)
-            manuname = Space(256)
+            pnpId = Space(256)
             i2c.ReadEDID(Displays(DevCnt), buf)
             i2c.GetEDIDOption(buf, EDID_MONITORNAME, name, 256)
             TrimBuffer(name)
-            i2c.GetEDIDOption(buf, EDID_PNPID, manuname, 256)
-            TrimBuffer(manuname)
-            str2 = name + " (" + manuname + ")"
-            cbDevices.Items.Add(str2)
+            i2c.GetEDIDOption(buf, EDID_PNPID, pnpId, 256)
+            TrimBuffer(pnpId)
+            cbDevices.Items.Add(name + " (" + pnpId + ")")
             DevCnt += 1
         Loop
 
@@ -201,8 +196,7 @@ Public Class Form1
     End Sub
 
     Public Sub ClickRefresh()
-        Dim e As New System.EventArgs
-        bkRefresh_Click(Me, e)
+        bkRefresh_Click(Me, System.EventArgs.Empty)
     End Sub
 
     Private Sub cbDevices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDevices.SelectedIndexChanged
@@ -313,7 +307,7 @@ Public Class Form1
     End Function
 
     Private Sub ts2show()
-        Dim res As Integer, cur As Integer, curTmp As Integer
+        Dim res As Integer, min As Integer, cur As Integer
 
         If ts2.Tag = 0 Then
             Exit Sub
@@ -368,90 +362,90 @@ Public Class Form1
             Exit Sub
         End If
 
-        ' The fourth argument is what is shown and scaled onto the slider; the third is not used.
+        ' The current value is shown and scaled onto the slider; the minimum is not used.
         ' Each control is enabled only when its own read returns 0, so an unsupported feature
         ' keeps "---".
-        res = i2c.GetMonitorBrightness(Displays(CurInd), cur, curTmp, BrightMax)
+        res = i2c.GetMonitorBrightness(Displays(CurInd), min, cur, BrightMax)
 
         If res = 0 Then
             gbBrightness.Enabled = True
-            lbBrightCur.Text = curTmp
+            lbBrightCur.Text = cur
             lbBrightMax.Text = BrightMax
-            tbBrightness.Value = CalculatePos(curTmp, BrightMax)
+            tbBrightness.Value = CalculatePos(cur, BrightMax)
         End If
 
-        res = i2c.GetMonitorContrast(Displays(CurInd), cur, curTmp, ContrastMax)
+        res = i2c.GetMonitorContrast(Displays(CurInd), min, cur, ContrastMax)
 
         If res = 0 Then
             gbContrast.Enabled = True
-            lbContrastCur.Text = curTmp
+            lbContrastCur.Text = cur
             lbContrastMax.Text = ContrastMax
-            tbContrast.Value = CalculatePos(curTmp, ContrastMax)
+            tbContrast.Value = CalculatePos(cur, ContrastMax)
         End If
 
-        res = i2c.GetMonitorGain(Displays(CurInd), GAINTYPE_RED, cur, curTmp, RedGainMax)
+        res = i2c.GetMonitorGain(Displays(CurInd), GAINTYPE_RED, min, cur, RedGainMax)
 
         If res = 0 Then
             gbRedGain.Enabled = True
-            lbRedGainCur.Text = curTmp
+            lbRedGainCur.Text = cur
             lbRedGainMax.Text = RedGainMax
-            tbRedGain.Value = CalculatePos(curTmp, RedGainMax)
+            tbRedGain.Value = CalculatePos(cur, RedGainMax)
         End If
 
-        res = i2c.GetMonitorGain(Displays(CurInd), GAINTYPE_GREEN, cur, curTmp, GreenGainMax)
+        res = i2c.GetMonitorGain(Displays(CurInd), GAINTYPE_GREEN, min, cur, GreenGainMax)
 
         If res = 0 Then
             gbGreenGain.Enabled = True
-            lbGreenGainCur.Text = curTmp
+            lbGreenGainCur.Text = cur
             lbGreenGainMax.Text = GreenGainMax
-            tbGreenGain.Value = CalculatePos(curTmp, GreenGainMax)
+            tbGreenGain.Value = CalculatePos(cur, GreenGainMax)
         End If
 
-        res = i2c.GetMonitorGain(Displays(CurInd), GAINTYPE_BLUE, cur, curTmp, BlueGainMax)
+        res = i2c.GetMonitorGain(Displays(CurInd), GAINTYPE_BLUE, min, cur, BlueGainMax)
 
         If res = 0 Then
             gbBlueGain.Enabled = True
-            lbBlueGainCur.Text = curTmp
+            lbBlueGainCur.Text = cur
             lbBlueGainMax.Text = BlueGainMax
-            tbBlueGain.Value = CalculatePos(curTmp, BlueGainMax)
+            tbBlueGain.Value = CalculatePos(cur, BlueGainMax)
         End If
 
-        res = i2c.GetMonitorDisplayAreaPosition(Displays(CurInd), POSTYPE_X, cur, curTmp, PosXMax)
+        res = i2c.GetMonitorDisplayAreaPosition(Displays(CurInd), POSTYPE_X, min, cur, PosXMax)
 
         ' A reported maximum of &HFFFF or more leaves the position and size controls disabled,
         ' even when the read returned 0.
         If res = 0 And PosXMax < &HFFFF Then
             gbPosX.Enabled = True
-            lbPosXCur.Text = curTmp
+            lbPosXCur.Text = cur
             lbPosXMax.Text = PosXMax
-            tbPosX.Value = CalculatePos(curTmp, PosXMax)
+            tbPosX.Value = CalculatePos(cur, PosXMax)
         End If
 
-        res = i2c.GetMonitorDisplayAreaPosition(Displays(CurInd), POSTYPE_Y, cur, curTmp, PosYMax)
+        res = i2c.GetMonitorDisplayAreaPosition(Displays(CurInd), POSTYPE_Y, min, cur, PosYMax)
 
         If res = 0 And PosYMax < &HFFFF Then
             gbPosY.Enabled = True
-            lbPosYCur.Text = curTmp
+            lbPosYCur.Text = cur
             lbPosYMax.Text = PosYMax
-            tbPosY.Value = CalculatePos(curTmp, PosYMax)
+            tbPosY.Value = CalculatePos(cur, PosYMax)
         End If
 
-        res = i2c.GetMonitorDisplayAreaSize(Displays(CurInd), SIZETYPE_WIDTH, cur, curTmp, WidthMax)
+        res = i2c.GetMonitorDisplayAreaSize(Displays(CurInd), SIZETYPE_WIDTH, min, cur, WidthMax)
 
         If res = 0 And WidthMax < &HFFFF Then
             gbWidth.Enabled = True
-            lbWidthCur.Text = curTmp
+            lbWidthCur.Text = cur
             lbWidthMax.Text = WidthMax
-            tbWidth.Value = CalculatePos(curTmp, WidthMax)
+            tbWidth.Value = CalculatePos(cur, WidthMax)
         End If
 
-        res = i2c.GetMonitorDisplayAreaSize(Displays(CurInd), SIZETYPE_HEIGHT, cur, curTmp, HeightMax)
+        res = i2c.GetMonitorDisplayAreaSize(Displays(CurInd), SIZETYPE_HEIGHT, min, cur, HeightMax)
 
         If res = 0 And HeightMax < &HFFFF Then
             gbHeight.Enabled = True
-            lbHeightCur.Text = curTmp
+            lbHeightCur.Text = cur
             lbHeightMax.Text = HeightMax
-            tbHeight.Value = CalculatePos(curTmp, HeightMax)
+            tbHeight.Value = CalculatePos(cur, HeightMax)
         End If
 
         ' The tag is cleared only after every slider has been loaded, which arms the ValueChanged

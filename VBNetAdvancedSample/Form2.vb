@@ -37,10 +37,10 @@ Public Class Form2
 
         ' The display is the one currently selected in Form1's default instance, so Form1 must
         ' have filled Displays and set CurInd before this form loads.
-        Dim DispInfo As Object = Form1.Displays(Form1.CurInd)
+        Dim Display As Object = Form1.Displays(Form1.CurInd)
         Dim edid = New Object
         Dim lvItem As ListViewItem
-        Dim tmp As Integer
+        Dim res As Integer
 
         Dim s As String
 
@@ -49,7 +49,7 @@ Public Class Form2
 
         ' ReadEDID fills edid, and every GetEDIDOption call below reads from it. It must run
         ' before any row is built.
-        Form1.i2c.ReadEDID(DispInfo, edid)
+        Form1.i2c.ReadEDID(Display, edid)
 
         ' Each block below follows the same pattern: add the row, read one option, then add the
         ' trimmed value or a dash.
@@ -57,10 +57,10 @@ Public Class Form2
         ' The buffer is reset to 1024 spaces before every call, so the size passed in always
         ' matches the string's length, whatever the previous row left in s.
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_PNPID, s, 1024)
+        res = Form1.i2c.GetEDIDOption(edid, EDID_PNPID, s, 1024)
         ' Any code at or above ERROR_FIRST means the option could not be read. Lower codes count
         ' as success, and only then is the buffer trimmed and shown.
-        If tmp < ERROR_FIRST Then
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -71,8 +71,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MANUFACTURER")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MANUFACTURER, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MANUFACTURER, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -82,8 +82,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_OPTIMALRESX")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_OPTIMALRESX, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_OPTIMALRESX, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -93,8 +93,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_OPTIMALRESY")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_OPTIMALRESY, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_OPTIMALRESY, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -103,8 +103,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_SERIALNUMBER")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_SERIALNUMBER, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_SERIALNUMBER, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -114,8 +114,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MONITORNAME")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MONITORNAME, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MONITORNAME, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -124,8 +124,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MINHFREQ")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MINHFREQ, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MINHFREQ, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -134,8 +134,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MAXHFREQ")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MAXHFREQ, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MAXHFREQ, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -144,8 +144,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MINVFREQ")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MINVFREQ, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MINVFREQ, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -155,8 +155,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MAXVFREQ")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MAXVFREQ, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MAXVFREQ, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -166,8 +166,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_GAMMA")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_GAMMA, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_GAMMA, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -176,8 +176,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_MANUFACTUREDATE")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_MANUFACTUREDATE, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_MANUFACTUREDATE, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -186,8 +186,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_INPUTTYPE")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_INPUTTYPE, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_INPUTTYPE, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -197,8 +197,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_HSIZE")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_HSIZE, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_HSIZE, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -207,8 +207,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_VSIZE")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_VSIZE, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_VSIZE, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -217,8 +217,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_ASPECTRATIO")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_ASPECTRATIO, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_ASPECTRATIO, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -227,8 +227,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_POWERMAN")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_POWERMAN, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_POWERMAN, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -238,8 +238,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_VERSION")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_VERSION, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_VERSION, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
@@ -248,8 +248,8 @@ Public Class Form2
 
         lvItem = lv.Items.Add("EDID_DISPLAYTYPE")
         s = Space(1024)
-        tmp = Form1.i2c.GetEDIDOption(edid, EDID_DISPLAYTYPE, s, 1024)
-        If tmp < ERROR_FIRST Then
+        res = Form1.i2c.GetEDIDOption(edid, EDID_DISPLAYTYPE, s, 1024)
+        If res < ERROR_FIRST Then
             Form1.TrimBuffer(s)
             lvItem.SubItems.Add(s)
         Else
