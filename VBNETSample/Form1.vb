@@ -1,6 +1,6 @@
 Public Class Form1
 
-    Dim i2c As New DDCHELPERXLib.WinI2CDDC
+    Dim i2c As New DDCHelperXLib.WinI2CDDC
 
     Const TECHNOLOGY_MASKCRT As Integer = 1
     Const TECHNOLOGY_GRILLCRT As Integer = 2
@@ -38,7 +38,7 @@ Public Class Form1
             ' so i = 48 gives "30: ".
             v = i \ 16
             col = i Mod 16
-            line = CStr(ToHex(v) & ToHex(col) & ": ")
+            line = ToHex(v) & ToHex(col) & ": "
 
             For offset = 0 To 15
                 ' Splits each byte into its high and low nibble, so 175 gives 10 and 15, printed
@@ -69,28 +69,25 @@ Public Class Form1
         ' NUL-filled buffers match the 256 length passed below, and the padding is trimmed when
         ' each entry is built.
         Dim DisplayName As String = New String(vbNullChar, 256)
-        Dim dispid As Object
-        Dim manuf As String = New String(vbNullChar, 256)
+        Dim edid As Object
+        Dim pnpId As String = New String(vbNullChar, 256)
         MyDisplayCount = 0
         cbMonitors.Items.Clear()
         ' If the first lookup fails, the combo stays empty and the EDID list keeps its old rows.
         If i2c.EnumGetFirst(Displays(MyDisplayCount)) = i2c.CTL_RES_OK Then
-            i2c.ReadEDID(Displays(MyDisplayCount), dispid)
-            i2c.GetEDIDOption(dispid, 6, DisplayName, 256)
-            i2c.GetEDIDOption(dispid, 1, manuf, 256)
-            Dim d As String
-            d = DisplayName.Trim(Chr(0)) + " (" + manuf.Trim(Chr(0)) + ")"
-            cbMonitors.Items.Add(d)
+            i2c.ReadEDID(Displays(MyDisplayCount), edid)
+            i2c.GetEDIDOption(edid, 6, DisplayName, 256)
+            i2c.GetEDIDOption(edid, 1, pnpId, 256)
+            cbMonitors.Items.Add(DisplayName.Trim(Chr(0)) + " (" + pnpId.Trim(Chr(0)) + ")")
             MyDisplayCount += 1
 
             ' Stops at Displays.Length, which is 11 because Displays(10) spans 0 to 10, so the
             ' combo index and the Displays index stay equal for every handler.
             While MyDisplayCount < Displays.Length AndAlso i2c.EnumGetNext(Displays(MyDisplayCount)) = i2c.CTL_RES_OK
-                i2c.ReadEDID(Displays(MyDisplayCount), dispid)
-                i2c.GetEDIDOption(dispid, 6, DisplayName, 256)
-                i2c.GetEDIDOption(dispid, 1, manuf, 256)
-                d = DisplayName.Trim(Chr(0)) + " (" + manuf.Trim(Chr(0)) + ")"
-                cbMonitors.Items.Add(d)
+                i2c.ReadEDID(Displays(MyDisplayCount), edid)
+                i2c.GetEDIDOption(edid, 6, DisplayName, 256)
+                i2c.GetEDIDOption(edid, 1, pnpId, 256)
+                cbMonitors.Items.Add(DisplayName.Trim(Chr(0)) + " (" + pnpId.Trim(Chr(0)) + ")")
                 MyDisplayCount += 1
 
             End While
@@ -115,8 +112,8 @@ Public Class Form1
         min=0
         max=0
         cur = 0
-        i2c.GetMonitorBrightness(Displays(idMonitor), min, max, cur)
-        edBright.Text = max.ToString
+        i2c.GetMonitorBrightness(Displays(idMonitor), min, cur, max)
+        edBright.Text = cur.ToString
     End Sub
 
     Private Sub bkSetBrightness_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bkSetBrightness.Click
@@ -125,7 +122,7 @@ Public Class Form1
         idMonitor = cbMonitors.SelectedIndex
         If idMonitor < 0 Then Exit Sub
         ' Empty or non-numeric text makes Convert.ToInt32 throw before the monitor is touched.
-        CurBright = Convert.ToInt32(edBright.Text.ToString)
+        CurBright = Convert.ToInt32(edBright.Text)
         i2c.SetMonitorBrightness(Displays(idMonitor), CurBright)
 
     End Sub
@@ -136,7 +133,7 @@ Public Class Form1
         If idMonitor < 0 Then Exit Sub
         ' Buffer length matches the 1024 passed to the call, and the unused NULs are trimmed
         ' afterwards.
-        Dim Caps As String = New [String](vbNullChar, 1024)
+        Dim Caps As String = New String(vbNullChar, 1024)
         i2c.GetMonitorCapabilitesStr(Displays(idMonitor), Caps, 1024)
         Caps = Caps.Trim(Chr(0))
         MessageBox.Show(Caps)
